@@ -4,9 +4,9 @@ Imports System
 Imports System.Web 
 Imports System.Web.UI.WebControls 
 
-'/ <summary> 
-'/   Page to Demonstrate Calendar Datashaping  
-'/ </summary>
+''' <summary> 
+'''   Page to Demonstrate Calendar Datashaping  
+''' </summary>
 Public Class Calendar
 	Inherits System.Web.UI.Page 
 	Protected WithEvents calSource As System.Web.UI.WebControls.Calendar
